@@ -42,6 +42,10 @@ Public Class frmMain
         If ADL = "\" Then ADL = UserProfile & "Local Settings\Application Data\"
         ADR = Environment.GetEnvironmentVariable("appdata") & "\"
         AUP = Environment.GetEnvironmentVariable("allusersprofile") & "\"
+        ProgramFiles = Environment.GetEnvironmentVariable("ProgramFiles") & "\"
+        ProgramFiles6432 = Environment.GetEnvironmentVariable("ProgramFiles(x86)") & "\"
+        ' Without ProgramFiles(x86), as on a 32-bit system, both point at ProgramFiles.
+        If ProgramFiles6432 = "\" Then ProgramFiles6432 = ProgramFiles
         MyDocs = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\"
         MyGames = MyDocs & "My Games\"
         If SavedGamesReDir IsNot Nothing Then
@@ -78,6 +82,7 @@ Public Class frmMain
 
         'Get database info
         DBInfo()
+        DBSupportedAssets()
 
         'Populate list box
         b_lstDetected.BeginUpdate()
@@ -524,7 +529,7 @@ Public Class frmMain
                             Case "(name = '" & b_arrDataLoc(CheckedIndex) & "\*.*')"
                                 Zip.UpdateDirectory(b_arrDataLoc(CheckedIndex), "")
                             Case Else
-                                Zip.UpdateSelectedFiles(DNZMask, b_arrDataLoc(CheckedIndex), "", True)
+                                Zip.UpdateSelectedFiles(DNZMask.Replace("\"c, Path.DirectorySeparatorChar), b_arrDataLoc(CheckedIndex).Replace("\"c, Path.DirectorySeparatorChar), "", True)
                         End Select
                         ' Fixed layout: a marker line, then asset, data location, append path,
                         ' mask, registry location, note, cloud ID and classification, then a
@@ -546,7 +551,7 @@ Public Class frmMain
                             ' Added only when the export actually produced the file. The Update
                             ' call replaces an entry of the same name that the whole-folder branch
                             ' already added.
-                            Zip.UpdateSelectedFiles("sgbrd.reg", b_arrDataLoc(CheckedIndex), "", False)
+                            Zip.UpdateSelectedFiles("sgbrd.reg", b_arrDataLoc(CheckedIndex).Replace("\"c, Path.DirectorySeparatorChar), "", False)
                         End If
                         'Save
                         Zip.Save()
@@ -611,10 +616,11 @@ Public Class frmMain
                         TotalBytes = (TotalBytes + Item.UncompressedSize)
                     Next
                     ' Only entries whose resolved path stays inside this folder are extracted;
-                    ' others are skipped without a message. The trailing backslash keeps a folder
-                    ' such as "C:\Save2" from passing as being under "C:\Save". The match ignores
+                    ' others are skipped without a message. The trailing separator keeps a folder
+                    ' such as "C:\Save2" from passing as being under "C:\Save". GetFullPath gives
+                    ' the system's separator, so the base ends in that one. The match ignores
                     ' case, as Windows paths do.
-                    Dim RestoreBase As String = Path.GetFullPath(r_arrDataLoc(CheckedIndex)).TrimEnd("\"c) & "\"
+                    Dim RestoreBase As String = Path.GetFullPath(r_arrDataLoc(CheckedIndex)).TrimEnd(Path.DirectorySeparatorChar) & Path.DirectorySeparatorChar
                     For Each Entry As ZipEntry In Zip
                         Dim EntryTarget As String = Path.GetFullPath(Path.Combine(RestoreBase, Entry.FileName))
                         If EntryTarget.StartsWith(RestoreBase, StringComparison.OrdinalIgnoreCase) Then

@@ -126,6 +126,7 @@ Module mdlUpdate
             ClearCommentArrays()
 
             DBInfo()
+            DBSupportedAssets()
             frmMain.b_lstDetected.BeginUpdate()
 
             CustomEntriesList()
