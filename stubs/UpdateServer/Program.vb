@@ -59,7 +59,7 @@ Public Module UpdateServer
             Dim Name As String = Nothing
             Answers.TryGetValue(Context.Request.Url.Host.ToLowerInvariant() & Context.Request.Url.PathAndQuery, Name)
             Try
-                If Name Is Nothing Then
+                If Name Is Nothing OrElse Not File.Exists(Path.Combine(DataDir, Name)) Then
                     Context.Response.StatusCode = 404
                 Else
                     Dim Body As Byte() = File.ReadAllBytes(Path.Combine(DataDir, Name))
