@@ -41,7 +41,10 @@ Public Module Harness
         Environment.SetEnvironmentVariable("PATH", Path.Combine(Root.FullName, "stubs", "path") & ":" & Environment.GetEnvironmentVariable("PATH"))
         Registry.LocalMachine.CreateSubKey("Software\Valve\Steam").SetValue("InstallPath", SteamDirectory)
         Registry.LocalMachine.CreateSubKey("Software\Crystal Racer").SetValue("InstallPath", Win & "\Games\Crystal Racer")
-        Registry.CurrentUser.CreateSubKey("Software\Lost Kingdom").SetValue("Hero", "Ada")
+        ' Flushed, since the regedit stand-in reads it from another process.
+        Dim Hero As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Lost Kingdom")
+        Hero.SetValue("Hero", "Ada")
+        Hero.Flush()
         For Each SaveFile As String In {
                 Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\My Games\Star Voyager\Saves\slot1.sav",
                 AppDataDir & "\Lost Kingdom\hero.sav", AppDataDir & "\Lost Kingdom\Profiles\ada.prf",
@@ -139,7 +142,7 @@ Public Module Harness
         If Loaded Then Return
         Loaded = True
         WriteOldAssetDB()
-        WriteArchive("Old Save", {"Old Save", "ADR|Old Save", "", "*.*", "", "An archive made elsewhere.", "", "Game"}, "slot.sav")
+        WriteArchive("Old Save", {"Old Save", "ADR|Old Save", "", "*.*", "", "An archive made elsewhere.", "", "Game"}, New Dictionary(Of String, String) From {{"slot.sav", "old"}})
         File.WriteAllText(Here & "/ignorelist.ini", "Quiet Harbor" & vbCrLf)
         File.WriteAllText(Here & "/options.ini", "[Window Settings]" & vbCrLf & "MainX=40" & vbCrLf & "MainY=30" & vbCrLf & "MainH=560" & vbCrLf & "MainW=420" & vbCrLf &
                           "[Options]" & vbCrLf & "SavePath=" & SaveDir & vbCrLf & "AddDatestamp=False" & vbCrLf & "DetectCache=True" & vbCrLf & "DatabaseUpdate=True" & vbCrLf)
@@ -189,20 +192,39 @@ Public Module Harness
         CloseAssetDB()
     End Sub
 
+    Public Const Marker As String = "***** DO NOT MODIFY COMMENT. SGB.NET NEEDS THIS INFORMATION TO RESTORE SAVES.*****"
+
     ''' <summary>
-    ''' An archive in the save folder with the comment's fields between the marker lines and each
-    ''' named entry, whose text is its own name.
+    ''' An archive in the save folder with the comment's fields between the marker lines.
     ''' </summary>
-    Public Sub WriteArchive(ByVal Name As String, ByVal Fields As String(), ByVal ParamArray Entries As String())
-        Dim Marker As String = "***** DO NOT MODIFY COMMENT. SGB.NET NEEDS THIS INFORMATION TO RESTORE SAVES.*****"
+    Public Sub WriteArchive(ByVal Name As String, ByVal Fields As String(), ByVal Entries As Dictionary(Of String, String))
         Using Zip As New Ionic.Zip.ZipFile()
-            For Each Entry As String In Entries
-                Zip.AddEntry(Entry, Entry)
+            For Each Entry As KeyValuePair(Of String, String) In Entries
+                Zip.AddEntry(Entry.Key, Entry.Value)
             Next
             Zip.Comment = Marker & vbCrLf & String.Join(vbCrLf, Fields) & vbCrLf & Marker
             Zip.Save(Unix(SaveDir & "\" & Name & ".sgbzip"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Checks only the named assets on the tab's list, clicks its Backup or Restore button and waits
+    ''' for the worker to finish. Gives every status text shown on the way.
+    ''' </summary>
+    Public Function Run(ByVal Tab As TabPage, ByVal ParamArray Names As String()) As List(Of String)
+        Dim Statuses As New List(Of String)
+        OnUi(Sub()
+                 Main.tabMain.SelectedTab = Tab
+                 Dim List As CheckedListBox = If(Tab Is Main.tabBackup, Main.b_lstDetected, Main.r_lstDetected)
+                 For i As Integer = 0 To List.Items.Count - 1
+                     List.SetItemChecked(i, Names.Contains(CStr(List.Items(i))))
+                 Next
+                 AddHandler Main.lblStatus.TextChanged, Sub() Statuses.Add(Main.lblStatus.Text)
+                 If Tab Is Main.tabBackup Then Main.b_btnBackup.PerformClick() Else Main.r_btnRestore.PerformClick()
+             End Sub)
+        WaitUntil(Function() Statuses.Count > 0 AndAlso Statuses.Last().EndsWith(" complete."))
+        Return Statuses
+    End Function
 
     Public Sub WriteFile(ByVal WindowsPath As String, ByVal Text As String)
         Directory.CreateDirectory(Path.GetDirectoryName(Unix(WindowsPath)))

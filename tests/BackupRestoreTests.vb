@@ -1,0 +1,83 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Jobs 6 to 8: backup, the restore list and restore.
+''' </summary>
+Partial Public Class ProgramTests
+    <Fact>
+    Public Sub J06_BackupZipsTheMaskedFilesWithTheCommentAndTheRegistryKey()
+        LoadMain()
+        WaitUntil(Function() DBVersion = 3)
+        Run(OnUi(Function() Main.tabBackup), "Lost Kingdom")
+        Using Zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Unix(SaveDir & "\Lost Kingdom.sgbzip"))
+            Assert.Equal({"Profiles/ada.prf", "hero.sav", "sgbrd.reg"}, Zip.EntryFileNames.OrderBy(Function(Name) Name, StringComparer.Ordinal))
+            Assert.Equal({Marker, "Lost Kingdom", "ADR|Lost Kingdom", "", "*.sav,Profiles|*.tmp,Cache", "HKEY_CURRENT_USER\Software\Lost Kingdom",
+                          "The registry key holds the chosen hero.", "", "Game", Marker}, Zip.Comment.Split({vbCrLf}, StringSplitOptions.None))
+            Using Reg As New StreamReader(Zip("sgbrd.reg").OpenReader())
+                Assert.Contains("""Hero""=""Ada""", Reg.ReadToEnd())
+            End Using
+        End Using
+        Assert.False(File.Exists(Unix(AppDataDir & "\Lost Kingdom\sgbrd.reg")))
+    End Sub
+
+    <Fact>
+    Public Sub J06_BackupNamesFollowDatestampAndNoOverwriteAndAVanishedFolderIsSkipped()
+        LoadMain()
+        WaitUntil(Function() DBVersion = 3)
+        OnUi(Sub()
+                 Main.o_chkAddDatestamp.Checked = True
+                 Main.o_chkNoBackupOverwrite.Checked = True
+             End Sub)
+        Run(OnUi(Function() Main.tabBackup), "Mountain Drive")
+        Run(OnUi(Function() Main.tabBackup), "Mountain Drive")
+        Dim Stamped As String = SaveDir & "\Mountain Drive (" & Replace(CStr(Today), "/", "-") & ")"
+        Assert.True(File.Exists(Unix(Stamped & ".sgbzip")) And File.Exists(Unix(Stamped & "(2).sgbzip")))
+        OnUi(Sub()
+                 Main.o_chkAddDatestamp.Checked = False
+                 Main.o_chkNoBackupOverwrite.Checked = False
+             End Sub)
+
+        Directory.Move(Unix(Win & "\Games\Crystal Racer\Saves"), Unix(Win & "\Games\Crystal Racer\Moved"))
+        Try
+            Assert.Contains("Crystal Racer has been removed, continuing..." & vbCrLf, Run(OnUi(Function() Main.tabBackup), "Crystal Racer"))
+            Assert.False(File.Exists(Unix(SaveDir & "\Crystal Racer.sgbzip")))
+        Finally
+            Directory.Move(Unix(Win & "\Games\Crystal Racer\Moved"), Unix(Win & "\Games\Crystal Racer\Saves"))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J07_RestoreListReadsArchiveCommentsAndLogsABrokenArchive()
+        LoadMain()
+        File.WriteAllText(Unix(SaveDir & "\Broken.sgbzip"), "not a zip")
+        Try
+            OnUi(Sub()
+                     Main.tabMain.SelectedTab = Main.tabRestore
+                     Main.r_btnRefresh.PerformClick()
+                     Assert.DoesNotContain("Broken", Items(Main.r_lstDetected))
+                     Main.r_lstDetected.SelectedItem = "Old Save"
+                     Assert.Equal(AppDataDir & "\Old Save", Main.txtEISavePathVal.Text)
+                     Assert.Equal("An archive made elsewhere.", Main.txtEINoteVal.Text)
+                     Assert.StartsWith("Backup Time: ", Main.r_lblModDate.Text)
+                 End Sub)
+            Assert.Contains("Restore List Population: Broken.sgbzip", File.ReadAllText(Here & "/error.log"))
+        Finally
+            File.Delete(Unix(SaveDir & "\Broken.sgbzip"))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J08_RestoreExtractsIntoTheDataFolderSkipsAClimbingEntryAndImportsTheRegistry()
+        LoadMain()
+        WriteArchive("Old Save", {"Old Save", "ADR|Old Save", "", "*.*", "HKEY_CURRENT_USER\Software\Old Save", "", "", "Game"},
+                     New Dictionary(Of String, String) From {{"slot.sav", "restored"}, {"Sub/deep.sav", "deep"}, {"../escaped.sav", "out"},
+                     {"sgbrd.reg", "Windows Registry Editor Version 5.00" & vbCrLf & vbCrLf & "[HKEY_CURRENT_USER\Software\Old Save]" & vbCrLf & """Level""=dword:00000007"}})
+        OnUi(Sub() Main.r_btnRefresh.PerformClick())
+        Run(OnUi(Function() Main.tabRestore), "Old Save")
+        Assert.Equal("restored", File.ReadAllText(Unix(AppDataDir & "\Old Save\slot.sav")))
+        Assert.Equal("deep", File.ReadAllText(Unix(AppDataDir & "\Old Save\Sub\deep.sav")))
+        Assert.False(File.Exists(Unix(AppDataDir & "\escaped.sav")))
+        Assert.False(File.Exists(Unix(AppDataDir & "\Old Save\sgbrd.reg")))
+        Assert.Equal(7, Registry.CurrentUser.OpenSubKey("Software\Old Save").GetValue("Level"))
+    End Sub
+End Class
