@@ -83,6 +83,14 @@ Public Module Harness
         UiThread.Start()
         Ready.WaitOne()
         Ui = Invoker
+        ' The forms are disposed on their own thread before the test domain unloads; left to the
+        ' finalizers, they fail in GDI+ and the unload times out.
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() OnUi(Sub()
+                                                                        For Each Open As Form In {Main(), Ignore(), Custom(), CustomAdd(), CustomEdit()}
+                                                                            Open.Dispose()
+                                                                        Next
+                                                                        Application.ExitThread()
+                                                                    End Sub)
     End Sub
 
     Private Sub AnswerMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
