@@ -37,7 +37,7 @@ if [ ! -d "$demo" ]; then
            "$steam\\steamapps\\common\\Frontier Farm\\save\\farm.sav" "$steam\\steamapps\\220\\shadercache\\cache.bin" \
            "$steam\\userdata\\1001\\440\\remote\\cloud.sav" "$localappdata\\Tide Editor\\Settings\\editor.cfg" \
            "$appdata\\Macromedia\\Flash Player\\#SharedObjects\\X1\\puzzlegarden.example\\garden.sol" \
-           "$win\\Backups\\readme.txt"; do
+           "$HOME\\Paper Fleet\\Saves\\fleet.sav" "$userprofile\\.paperfleet\\fleet.cfg" "$win\\Backups\\readme.txt"; do
     mkdir -p "$(dirname "$(unix "$f")")"
     echo "demo data: $(basename "$(unix "$f")")" > "$(unix "$f")"
   done

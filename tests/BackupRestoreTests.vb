@@ -44,6 +44,12 @@ Partial Public Class ProgramTests
         Finally
             Directory.Move(Unix(Win & "\Games\Crystal Racer\Moved"), Unix(Win & "\Games\Crystal Racer\Saves"))
         End Try
+
+        ' An archive that cannot be written is logged.
+        Directory.CreateDirectory(Unix(SaveDir & "\Star Voyager.sgbzip"))
+        Run(OnUi(Function() Main.tabBackup), "Star Voyager")
+        Directory.Delete(Unix(SaveDir & "\Star Voyager.sgbzip"))
+        Assert.Contains("Backup: Star Voyager.sgbzip: ", File.ReadAllText(Here & "/error.log"))
     End Sub
 
     <Fact>

@@ -14,11 +14,13 @@ Partial Public Class ProgramTests
                  AddCustomEntry()
                  Main.b_btnRefresh.PerformClick()
                  Dim Found As List(Of String) = Items(Main.b_lstDetected)
-                 Assert.Equal({"Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Puzzle Garden", "Shader Cache (220)", "Shader Cache (330)",
+                 Assert.Equal({"Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Paper Fleet", "Paper Fleet (Settings)", "Puzzle Garden", "Shader Cache (220)", "Shader Cache (330)",
                                "Skyline Cloud (1001)", "Star Voyager", "Star Voyager (Config)", "Tide Editor"}, Found)
                  Assert.Equal(Win & "\Custom\Farm", b_arrDataLoc(Found.IndexOf("Frontier Farm")))
                  Assert.Equal(Win & "\Games\Crystal Racer\Saves", b_arrDataLoc(Found.IndexOf("Crystal Racer")))
                  Assert.Equal(Win & "\Program Files\Mountain Drive\Saves", b_arrDataLoc(Found.IndexOf("Mountain Drive")))
+                 Assert.Equal(Win & "\Users\demo\.paperfleet", b_arrDataLoc(Found.IndexOf("Paper Fleet (Settings)")))
+                 Assert.Equal(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Paper Fleet\Saves", b_arrDataLoc(Found.IndexOf("Paper Fleet")))
                  Assert.Equal(Unix(SteamDirectory & "\steamapps\330") & "\shadercache", b_arrDataLoc(Found.IndexOf("Shader Cache (330)")))
                  Assert.Equal(Unix(AppDataDir & "\Macromedia\Flash Player\#SharedObjects\X1\puzzlegarden.example"), Unix(b_arrDataLoc(Found.IndexOf("Puzzle Garden"))))
 
@@ -26,7 +28,7 @@ Partial Public Class ProgramTests
                      Box.Checked = False
                  Next
                  Main.b_btnRefresh.PerformClick()
-                 Assert.Equal({"Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Star Voyager", "Star Voyager (Config)"}, Items(Main.b_lstDetected))
+                 Assert.Equal({"Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Paper Fleet", "Paper Fleet (Settings)", "Star Voyager", "Star Voyager (Config)"}, Items(Main.b_lstDetected))
                  Main.o_chkDetectStandardDB.Checked = False
                  Main.o_chkDetectStandardDB.Checked = True
                  Main.b_btnRefresh.PerformClick()

@@ -47,6 +47,7 @@ Public Module Harness
         Hero.Flush()
         For Each SaveFile As String In {
                 Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\My Games\Star Voyager\Saves\slot1.sav",
+                Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Paper Fleet\Saves\fleet.sav", Win & "\Users\demo\.paperfleet\fleet.cfg",
                 AppDataDir & "\Lost Kingdom\hero.sav", AppDataDir & "\Lost Kingdom\Profiles\ada.prf",
                 AppDataDir & "\Lost Kingdom\session.tmp", AppDataDir & "\Lost Kingdom\Cache\map.bin",
                 Win & "\Games\Crystal Racer\Saves\track.sav", Win & "\Program Files\Mountain Drive\Saves\route.sav",

@@ -10,6 +10,8 @@ INSERT INTO Assets VALUES
 ('Frontier Farm', 'SteamCommon|Frontier Farm\save', '', '*.*', '', '', '', 'Game'),
 ('Frontier Farm (Replays)', 'SteamCommon|Frontier Farm\replays', '', '*.*', '', '', '', 'Game'),
 ('Quiet Harbor', 'AUP|Quiet Harbor\Saves', '', '*.*', '', '', '', 'Game'),
+('Paper Fleet', 'MyDocs|Paper Fleet\Saves', '', '*.*', '', '', '', 'Game'),
+('Paper Fleet (Settings)', 'UserProfile|.paperfleet', '', '*.cfg', '', 'Settings kept in the user folder.', '', 'Game'),
 ('Tide Editor', 'ADL|Tide Editor\Settings', '', '*.*', '', 'Editor preferences.', '', 'Application'),
 ('Shader Cache', 'shadercache', '', '*.*', '', '', '', 'Cache'),
 ('Skyline Cloud', '', '', '*.*', '', '', '440\remote', 'Cloud'),
