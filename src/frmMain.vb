@@ -529,6 +529,8 @@ Public Class frmMain
                             Case "(name = '" & b_arrDataLoc(CheckedIndex) & "\*.*')"
                                 Zip.UpdateDirectory(b_arrDataLoc(CheckedIndex), "")
                             Case Else
+                                ' DotNetZip selects by paths in the system's separator, which on
+                                ' Windows is "\" already.
                                 Zip.UpdateSelectedFiles(DNZMask.Replace("\"c, Path.DirectorySeparatorChar), b_arrDataLoc(CheckedIndex).Replace("\"c, Path.DirectorySeparatorChar), "", True)
                         End Select
                         ' Fixed layout: a marker line, then asset, data location, append path,
