@@ -222,16 +222,18 @@ Public Module Harness
     ''' </summary>
     Public Function Run(ByVal Tab As TabPage, ByVal ParamArray Names As String()) As List(Of String)
         Dim Statuses As New List(Of String)
+        Dim Record As EventHandler = Sub() Statuses.Add(Main.lblStatus.Text)
         OnUi(Sub()
                  Main.tabMain.SelectedTab = Tab
                  Dim List As CheckedListBox = If(Tab Is Main.tabBackup, Main.b_lstDetected, Main.r_lstDetected)
                  For i As Integer = 0 To List.Items.Count - 1
                      List.SetItemChecked(i, Names.Contains(CStr(List.Items(i))))
                  Next
-                 AddHandler Main.lblStatus.TextChanged, Sub() Statuses.Add(Main.lblStatus.Text)
+                 AddHandler Main.lblStatus.TextChanged, Record
                  If Tab Is Main.tabBackup Then Main.b_btnBackup.PerformClick() Else Main.r_btnRestore.PerformClick()
              End Sub)
         WaitUntil(Function() Statuses.Count > 0 AndAlso Statuses.Last().EndsWith(" complete."))
+        OnUi(Sub() RemoveHandler Main.lblStatus.TextChanged, Record)
         Return Statuses
     End Function
 
