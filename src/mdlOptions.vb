@@ -24,19 +24,26 @@ Module mdlOptions
         DetectCustomDB = CBool(OptionsINI.GetString("Options", "DetectCustomDB", CBool(True)))
         frmMain.o_chkDetectCustomDB.Checked = DetectCustomDB
 
+        ' Setting o_chkDetectStandardDB runs its handler, which re-checks the four sub-options and
+        ' saves True for each, so their saved values are read before it and given back after it.
+        Dim SavedApplications As Boolean = CBool(OptionsINI.GetString("Options", "DetectApplications", CBool(True)))
+        Dim SavedFlash As Boolean = CBool(OptionsINI.GetString("Options", "DetectFlash", CBool(True)))
+        Dim SavedCloud As Boolean = CBool(OptionsINI.GetString("Options", "DetectCloud", CBool(True)))
+        Dim SavedCache As Boolean = CBool(OptionsINI.GetString("Options", "DetectCache", CBool(True)))
+
         DetectStandardDB = CBool(OptionsINI.GetString("Options", "DetectStandardDB", CBool(True)))
         frmMain.o_chkDetectStandardDB.Checked = DetectStandardDB
 
-        DetectApplications = CBool(OptionsINI.GetString("Options", "DetectApplications", CBool(True)))
+        DetectApplications = SavedApplications
         frmMain.o_chkDetectApplications.Checked = DetectApplications
 
-        DetectFlash = CBool(OptionsINI.GetString("Options", "DetectFlash", CBool(True)))
+        DetectFlash = SavedFlash
         frmMain.o_chkDetectFlash.Checked = DetectFlash
 
-        DetectCloud = CBool(OptionsINI.GetString("Options", "DetectCloud", CBool(True)))
+        DetectCloud = SavedCloud
         frmMain.o_chkDetectCloud.Checked = DetectCloud
 
-        DetectCache = CBool(OptionsINI.GetString("Options", "DetectCache", CBool(True)))
+        DetectCache = SavedCache
         frmMain.o_chkDetectCache.Checked = DetectCache
     End Sub
 

@@ -7,6 +7,8 @@ Partial Public Class ProgramTests
         LoadMain()
         WaitUntil(Function() DBVersion = 3)
         OnUi(Sub()
+                 ' Flash detection was saved off before the start.
+                 Main.o_chkDetectFlash.Checked = True
                  ' A custom entry is read first, so a standard row of the same name is left out.
                  WriteFile(Win & "\Custom\Farm\farm.sav", "save data")
                  CustomAdd().txtAddAsset.Text = "Frontier Farm"

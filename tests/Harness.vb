@@ -154,7 +154,7 @@ Public Module Harness
         WriteArchive("Old Save", {"Old Save", "ADR|Old Save", "", "*.*", "", "An archive made elsewhere.", "", "Game"}, New Dictionary(Of String, String) From {{"slot.sav", "old"}})
         File.WriteAllText(Here & "/ignorelist.ini", "Quiet Harbor" & vbCrLf)
         File.WriteAllText(Here & "/options.ini", "[Window Settings]" & vbCrLf & "MainX=40" & vbCrLf & "MainY=30" & vbCrLf & "MainH=560" & vbCrLf & "MainW=420" & vbCrLf &
-                          "[Options]" & vbCrLf & "SavePath=" & SaveDir & vbCrLf & "AddDatestamp=False" & vbCrLf & "DetectCache=True" & vbCrLf & "DatabaseUpdate=True" & vbCrLf)
+                          "[Options]" & vbCrLf & "SavePath=" & SaveDir & vbCrLf & "AddDatestamp=False" & vbCrLf & "DetectCache=True" & vbCrLf & "DetectFlash=False" & vbCrLf & "DatabaseUpdate=True" & vbCrLf)
         OnUi(Sub() Main.Show())
     End Sub
 
