@@ -22,8 +22,12 @@ Module mdlList_Custom
             Dim sqlReader As SQLite.SQLiteDataReader = cSQLcommand.ExecuteReader
 
             ' Each row fills both the b* and z* copies. This table has no AppendPath, CloudID or
-            ' Classification column, so those fields are not set here.
+            ' Classification column, so each row gets an empty AppendPath and CloudID and is a
+            ' Game, which the restore list resolves as bParseDataLoc does here.
             While sqlReader.Read()
+                zAppendPath = ""
+                zCloudID = ""
+                zClassification = "Game"
                 bAsset = sqlReader(0)
                 zAsset = sqlReader(0)
                 bDataLoc = sqlReader(1)

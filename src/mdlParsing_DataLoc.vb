@@ -187,7 +187,7 @@ Module mdlParsing_DataLoc
 
     ''' <summary>
     ''' Restore counterpart of bParseDataLoc. The folder need not exist; any result containing ":\"
-    ''' is listed.
+    ''' (or ":" and the system's separator) is listed.
     ''' </summary>
     Public Sub zParseDataLoc()
         'If this DataLoc uses a registry key, get the value contained by that DataLoc
@@ -233,7 +233,8 @@ Module mdlParsing_DataLoc
         zDataLoc = Replace(zDataLoc, "@LongDash@", "–")
         zDataLoc = Replace(zDataLoc, "\\", "\")
 
-        If InStr(zDataLoc, ":\") <> 0 Then
+        ' A path in the system's separator is read as if written with "\", which on Windows it is.
+        If InStr(zDataLoc.Replace(IO.Path.DirectorySeparatorChar, "\"c), ":\") <> 0 Then
             'Put this result into our output
             rNewIndex = frmMain.r_lstDetected.Items.Add(zAsset)
             UpdateRestoreArrays()

@@ -73,6 +73,42 @@ Partial Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub J08_ACustomEntrysBackupIsListedForRestoreAndRestoredWithItsRegistryKey()
+        LoadMain()
+        WaitUntil(Function() DBVersion = 3)
+        ' Mono's folder dialog gives "/" paths.
+        Dim Folder As String = Unix(Win & "\Users\demo\Documents\Journal Keeper")
+        WriteFile(Folder & "/page.sav", "page one")
+        Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Journal Keeper")
+        Key.SetValue("Page", "one")
+        Key.Flush()
+        OnUi(Sub()
+                 CustomAdd().txtAddAsset.Text = "Journal Keeper"
+                 CustomAdd().txtAddDataLoc.Text = Folder
+                 CustomAdd().txtAddMask.Text = "*.*"
+                 CustomAdd().txtAddRegLoc.Text = "HKEY_CURRENT_USER\Software\Journal Keeper"
+                 AddCustomEntry()
+                 Main.tabMain.SelectedTab = Main.tabBackup
+                 Main.b_btnRefresh.PerformClick()
+             End Sub)
+        Run(OnUi(Function() Main.tabBackup), "Journal Keeper")
+        Using Zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Unix(SaveDir & "\Journal Keeper.sgbzip"))
+            Assert.Equal({"Journal Keeper", Folder, "", "*.*", "HKEY_CURRENT_USER\Software\Journal Keeper", "", "", "Game"}, Zip.Comment.Split({vbCrLf}, StringSplitOptions.None).Skip(1).Take(8))
+        End Using
+        OnUi(Sub()
+                 Main.tabMain.SelectedTab = Main.tabRestore
+                 Main.r_btnRefresh.PerformClick()
+                 Assert.Contains("Journal Keeper", Items(Main.r_lstDetected))
+             End Sub)
+        File.Delete(Folder & "/page.sav")
+        ' Deleted here, since this process would keep reading its own copy of a changed value.
+        Registry.CurrentUser.DeleteSubKeyTree("Software\Journal Keeper")
+        Run(OnUi(Function() Main.tabRestore), "Journal Keeper")
+        Assert.Equal("page one", File.ReadAllText(Folder & "/page.sav"))
+        Assert.Equal("one", Registry.CurrentUser.OpenSubKey("Software\Journal Keeper").GetValue("Page"))
+    End Sub
+
+    <Fact>
     Public Sub J08_RestoreExtractsIntoTheDataFolderSkipsAClimbingEntryAndImportsTheRegistry()
         LoadMain()
         WriteArchive("Old Save", {"Old Save", "ADR|Old Save", "", "*.*", "HKEY_CURRENT_USER\Software\Old Save", "", "", "Game"},
