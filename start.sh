@@ -3,6 +3,10 @@
 # (reached through http_proxy), regedit and explorer stand-ins first on PATH, a display (Xvfb when
 # none is set) and a stand-in Windows environment outside the repo (SGB_DEMO, default
 # ~/sgb-demo) whose folders lie under a directory named "C:". The server stops when the program closes.
+# Mono runs a program named like a web address for Process.Start(<address>), so each address in
+# src/*.vb gets a link to the browser stand-in (stubs/browser) at <SGB_DEMO>/web/<n>/<address>, one
+# folder an address, added to the end of PATH in sorted order: "http://backuptool.example" is a file
+# in its folder and a folder in the forum's, so the shorter address's folder comes first.
 set -eu
 root=$(cd "$(dirname "$0")" && pwd)
 demo=${SGB_DEMO:-$HOME/sgb-demo}
@@ -47,6 +51,15 @@ if [ ! -d "$demo" ]; then
     "$(reg "$steam")" "$(reg "$win\\Games\\Crystal Racer")" > "$demo/setup.reg"
   regedit /s "$demo/setup.reg"
 fi
+
+rm -rf "$demo/web"
+n=0
+while IFS= read -r address; do
+  n=$((n + 1))
+  mkdir -p "$(dirname "$demo/web/$n/$address")"
+  ln -s "$root/stubs/browser" "$demo/web/$n/$address"
+  PATH="$PATH:$demo/web/$n"
+done < <(grep -oh '"https\?://[^"]*"' "$root"/src/*.vb | tr -d '"' | LC_ALL=C sort -u)
 
 mono "$root/stubs/UpdateServer/bin/Debug/net48/UpdateServer.exe" "$port" &
 server=$!

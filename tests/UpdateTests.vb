@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 12 to 14 and 16: database and program updates, the supported assets list and window places.
+''' Jobs 12 to 16: database and program updates, the supported assets list, web links and window places.
 ''' </summary>
 Partial Public Class ProgramTests
     <Fact>
@@ -63,6 +63,24 @@ Partial Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub J15_TheForumLinkAsksForItsAddressAndTheProgramGoesOn()
+        LoadMain()
+        ' Mono runs a program named like the address, found on PATH: here a script that writes down
+        ' the name it was run by.
+        Dim Web As String = Here & "/web"
+        Dim Opened As String = Web & "/opened.txt"
+        Directory.CreateDirectory(Web & "/http:/backuptool.example")
+        File.Delete(Opened)
+        File.WriteAllText(Web & "/http:/backuptool.example/forum", "#!/bin/sh" & vbLf & "echo ""$0"" > '" & Opened & "'" & vbLf)
+        Process.Start("chmod", "+x '" & Web & "/http:/backuptool.example/forum'").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Environment.GetEnvironmentVariable("PATH") & ":" & Web)
+        OnUi(Sub() ClickLink(Main.a_lnkForum))
+        WaitUntil(Function() File.Exists(Opened) AndAlso File.ReadAllText(Opened).EndsWith(vbLf))
+        Assert.Equal(Web & "/http://backuptool.example/forum", File.ReadAllText(Opened).TrimEnd())
+        Assert.True(OnUi(Function() Main.Visible))
+    End Sub
+
+    <Fact>
     Public Sub J16_EachWindowComesBackWhereItWasClosed()
         LoadMain()
         For Each Dialog As Func(Of Form) In New Func(Of Form)() {Function() Ignore(), Function() Custom(), Function() CustomAdd(), Function() CustomEdit()}
@@ -79,6 +97,7 @@ Partial Public Class ProgramTests
         ' The main window goes last: closing it ends the program's run.
         OnUi(Sub()
                  Main.Bounds = New Drawing.Rectangle(50, 60, 430, 570)
+                 Main.b_lstDetected.SetItemChecked(Main.b_lstDetected.Items.IndexOf("Lost Kingdom"), True)
                  Main.Close()
              End Sub)
         Assert.Equal({"50", "60", "570", "430"}, {"MainX", "MainY", "MainH", "MainW"}.Select(Function(Key) OptionsINI.GetString("Window Settings", Key, "")))
