@@ -131,6 +131,9 @@ Public Module Harness
     ''' Starts Body on the UI thread without waiting, for a click that opens a modal dialog.
     ''' </summary>
     Public Sub StartOnUi(ByVal Body As Action)
+        ' A dialog just closed stays modal until its loop ends, and a dialog opened before that
+        ' would run inside the old loop and be hidden when it ends.
+        WaitUntil(Function() Not {Ignore(), Custom(), CustomAdd(), CustomEdit()}.Any(Function(Dialog) Dialog.Modal AndAlso Not Dialog.Visible))
         Ui.BeginInvoke(Body)
     End Sub
 
