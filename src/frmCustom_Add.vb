@@ -70,7 +70,7 @@ Public Class frmCustom_Add
                 Dim cUser As RegistryKey
                 Dim USERreg As String = txtAddRegLoc.Text.Replace("HKEY_CURRENT_USER\", "")
                 ' Returns Nothing when the key does not exist.
-                cUser = Registry.CurrentUser.OpenSubKey(USERreg, True)
+                cUser = Registry.CurrentUser.OpenSubKey(USERreg)
                 If cUser Is Nothing Then
                     MessageBox.Show("Invalid registry key specified. Please use a fully qualified registry path.", "Unable To Add Entry", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -80,7 +80,7 @@ Public Class frmCustom_Add
             If InStr(txtAddRegLoc.Text, "HKEY_LOCAL_MACHINE\") <> 0 Then
                 Dim lMachine As RegistryKey
                 Dim LMreg As String = txtAddRegLoc.Text.Replace("HKEY_LOCAL_MACHINE\", "")
-                lMachine = Registry.LocalMachine.OpenSubKey(LMreg, True)
+                lMachine = Registry.LocalMachine.OpenSubKey(LMreg)
                 If lMachine Is Nothing Then
                     MessageBox.Show("Invalid registry key specified. Please use a fully qualified registry path.", "Unable To Add Entry", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub

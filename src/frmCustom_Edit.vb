@@ -53,9 +53,9 @@ Public Class frmCustom_Edit
             If InStr(txtEditRegLoc.Text, "HKEY_CURRENT_USER\") <> 0 Then
                 Dim RegTest As Microsoft.Win32.RegistryKey
                 Dim RegNoHive As String = txtEditRegLoc.Text.Replace("HKEY_CURRENT_USER\", "")
-                ' The key must already exist and open with write access. Replace strips every
+                ' The key must already exist; it is opened only to read. Replace strips every
                 ' occurrence of the hive prefix, not just the leading one.
-                RegTest = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegNoHive, True)
+                RegTest = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegNoHive)
                 If RegTest Is Nothing Then
                     MessageBox.Show("Invalid registry key specified. Please use a fully qualified registry path.", "Unable To Edit Entry", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -65,7 +65,7 @@ Public Class frmCustom_Edit
             If InStr(txtEditRegLoc.Text, "HKEY_LOCAL_MACHINE\") <> 0 Then
                 Dim RegTest As Microsoft.Win32.RegistryKey
                 Dim RegNoHive As String = txtEditRegLoc.Text.Replace("HKEY_LOCAL_MACHINE\", "")
-                RegTest = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RegNoHive, True)
+                RegTest = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RegNoHive)
                 If RegTest Is Nothing Then
                     MessageBox.Show("Invalid registry key specified. Please use a fully qualified registry path.", "Unable To Edit Entry", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub

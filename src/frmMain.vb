@@ -52,7 +52,11 @@ Public Class frmMain
             SavedGames = SavedGamesReDir.GetValue("{4C5C32FF-BB9D-43B0-B5B4-2D72E54EAAA4}")
             SavedGamesReDir.Dispose()
         End If
-        If SavedGames = Nothing And Directory.Exists(UserProfile & "Saved Games") Then
+        ' A folder from the registry gets the trailing backslash the other tokens have. With none
+        ' there, Saved Games under the user profile is used, else the documents folder.
+        If SavedGames <> Nothing Then
+            SavedGames = SavedGames.TrimEnd("\"c) & "\"
+        ElseIf Directory.Exists(UserProfile & "Saved Games") Then
             SavedGames = UserProfile & "Saved Games\"
         Else
             SavedGames = MyDocs

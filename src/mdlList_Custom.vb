@@ -40,6 +40,7 @@ Module mdlList_Custom
                 zNote = sqlReader(4)
                 bParseDataLoc()
             End While
+            sqlReader.Close()
             CloseCustomDB()
         End If
     End Sub
@@ -60,6 +61,7 @@ Module mdlList_Custom
                 bNote = sqlReader(4)
                 frmCustom.lstCustomEntries.Items.Add(bAsset)
             End While
+            sqlReader.Close()
             CloseCustomDB()
         End If
     End Sub
@@ -106,6 +108,7 @@ Module mdlList_Custom
                 frmCustom_Edit.txtEditRegLoc.Text = bRegLoc
                 frmCustom_Edit.txtEditNote.Text = bNote
             End While
+            sqlReader.Close()
             CloseCustomDB()
         End If
     End Sub

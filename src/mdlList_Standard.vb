@@ -12,6 +12,7 @@ Module mdlList_Standard
                 frmMain.lblDBVerVal.ForeColor = Color.Black
                 frmMain.lblDBVerVal.Text = "Version: " & DBVersion & vbCrLf & DBRelDate
             End While
+            sqlReader.Close()
             CloseAssetDB()
         Catch ex As Exception
             Dim LogErrorFile As IO.FileStream = New IO.FileStream(Application.StartupPath & "\error.log", IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
@@ -76,6 +77,7 @@ Module mdlList_Standard
                         bParseDataLoc()
                 End Select
             End While
+            sqlReader.Close()
             CloseAssetDB()
         End If
     End Sub
@@ -100,6 +102,7 @@ Module mdlList_Standard
                     i = i + 1
                 End If
             End While
+            sqlReader.Close()
             CloseAssetDB()
 
             ' FileMode.Create truncates the file, so the seek lands at 0 and the file is rewritten

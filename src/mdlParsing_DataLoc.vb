@@ -92,14 +92,14 @@ Module mdlParsing_DataLoc
         Dim steamappsSubfolder As IO.DirectoryInfo
         For Each steamappsSubfolder In steamappsFolder.GetDirectories
             strAppID = steamappsSubfolder.Name
-            ' bDataLoc is made absolute only for this folder and reset at the end of each pass, so
-            ' the next folder starts from the relative path.
-            bDataLoc = steamappsSubfolder.FullName & "\" & bDataLoc
+            ' bDataLoc is made absolute only for this folder, always from the relative path, so a
+            ' pass that skips the reset below does not change the next folder's path.
+            bDataLoc = steamappsSubfolder.FullName & "\" & OldbDataLoc
             If IO.Directory.Exists(bDataLoc) Then
                 'First, check for whether this entry is blanket-ignored
                 Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset & " (" & strAppID & ")")
-                ' An ignored match stops the scan of every remaining subfolder, not just this one.
-                If i <> -1 Then Exit Sub
+                ' An ignored match skips only this subfolder.
+                If i <> -1 Then Continue For
 
                 'Don't duplicate entry in detected assets
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strAppID & ")") Then Continue For
@@ -136,7 +136,7 @@ Module mdlParsing_DataLoc
             If IO.Directory.Exists(bDataLoc) Then
                 'First, check for whether this entry is blanket-ignored
                 Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset & " (" & strUserID & ")")
-                If i <> -1 Then Exit Sub
+                If i <> -1 Then Continue For
 
                 'Don't duplicate entry in detected assets
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strUserID & ")") Then Continue For

@@ -71,7 +71,7 @@ Module mdlShared
             End If
 
             If File.Exists(frmMain.txtSavePath.Text & "\" & frmMain.r_lstDetected.Text.Replace(": ", " - ") & ".sgbzip") Then
-                frmMain.r_lblModDate.Text = "Backup Time: " & IO.File.GetLastAccessTime(frmMain.txtSavePath.Text & "\" & frmMain.r_lstDetected.Text.Replace(": ", " - ") & ".sgbzip")
+                frmMain.r_lblModDate.Text = "Backup Time: " & IO.File.GetLastWriteTime(frmMain.txtSavePath.Text & "\" & frmMain.r_lstDetected.Text.Replace(": ", " - ") & ".sgbzip")
             Else
                 frmMain.r_lblModDate.Text = "No backup found for this asset."
             End If

@@ -66,7 +66,7 @@ Module mdlVariables
     Public zc_arrNote As New ArrayList
     'System Registry Key Variables
     Public HKCU As RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
-    Public HKLM As RegistryKey = Registry.LocalMachine.OpenSubKey("Software", True)
+    Public HKLM As RegistryKey = Registry.LocalMachine.OpenSubKey("Software")
     Public SavedGamesReDir As RegistryKey = HKCU.OpenSubKey("Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders", False)
     Public SteamInstall As RegistryKey = HKLM.OpenSubKey("Valve\Steam", False)
     Public SourceModInstall As RegistryKey = HKCU.OpenSubKey("Valve\Steam", False)

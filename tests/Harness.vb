@@ -45,12 +45,13 @@ Public Module Harness
         Dim Hero As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Lost Kingdom")
         Hero.SetValue("Hero", "Ada")
         Hero.Flush()
+        Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\User Shell Folders").SetValue("{4C5C32FF-BB9D-43B0-B5B4-2D72E54EAAA4}", Win & "\Users\demo\Moved Saves")
         For Each SaveFile As String In {
                 Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\My Games\Star Voyager\Saves\slot1.sav",
                 Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Paper Fleet\Saves\fleet.sav", Win & "\Users\demo\.paperfleet\fleet.cfg",
                 AppDataDir & "\Lost Kingdom\hero.sav", AppDataDir & "\Lost Kingdom\Profiles\ada.prf",
                 AppDataDir & "\Lost Kingdom\session.tmp", AppDataDir & "\Lost Kingdom\Cache\map.bin",
-                Win & "\Games\Crystal Racer\Saves\track.sav", Win & "\Program Files\Mountain Drive\Saves\route.sav",
+                Win & "\Games\Crystal Racer\Saves\track.sav", Win & "\Users\demo\Moved Saves\Night Courier\night.sav", Win & "\Program Files\Mountain Drive\Saves\route.sav",
                 Win & "\ProgramData\Quiet Harbor\Saves\harbor.sav", SteamDirectory & "\steamapps\common\Frontier Farm\save\farm.sav",
                 SteamDirectory & "\steamapps\220\shadercache\c.bin", SteamDirectory & "\steamapps\330\shadercache\c.bin",
                 SteamDirectory & "\steamapps\440\other.bin", SteamDirectory & "\userdata\1001\440\remote\cloud.sav",

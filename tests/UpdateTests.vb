@@ -57,8 +57,8 @@ Partial Public Class ProgramTests
                  DBInfo()
                  DBSupportedAssets()
              End Sub)
-        Assert.Equal({"List of supported games and applications for database version 3 (12/01/2026).", "", "Total count: 11", "",
-                      "Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Paper Fleet", "Puzzle Garden", "Quiet Harbor", "Shader Cache",
+        Assert.Equal({"List of supported games and applications for database version 3 (12/01/2026).", "", "Total count: 12", "",
+                      "Crystal Racer", "Frontier Farm", "Lost Kingdom", "Mountain Drive", "Night Courier", "Paper Fleet", "Puzzle Garden", "Quiet Harbor", "Shader Cache",
                       "Skyline Cloud", "Star Voyager", "Tide Editor"}, File.ReadAllLines(Here & "/supportedassets.txt"))
     End Sub
 

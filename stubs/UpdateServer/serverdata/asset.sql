@@ -7,6 +7,7 @@ INSERT INTO Assets VALUES
 ('Lost Kingdom', 'ADR|Lost Kingdom', '', '*.sav,Profiles|*.tmp,Cache', 'HKEY_CURRENT_USER\Software\Lost Kingdom', 'The registry key holds the chosen hero.', '', 'Game'),
 ('Crystal Racer', 'HKEY|Crystal Racer\InstallPath', '\Saves', '*.*', '', 'Found through the registry.', '', 'Game'),
 ('Mountain Drive', 'ProgramFiles|Mountain Drive\Saves', '', '*.sav', '', '', '', 'Game'),
+('Night Courier', 'SavedGames|Night Courier', '', '*.*', '', '', '', 'Game'),
 ('Frontier Farm', 'SteamCommon|Frontier Farm\save', '', '*.*', '', '', '', 'Game'),
 ('Frontier Farm (Replays)', 'SteamCommon|Frontier Farm\replays', '', '*.*', '', '', '', 'Game'),
 ('Quiet Harbor', 'AUP|Quiet Harbor\Saves', '', '*.*', '', '', '', 'Game'),
