@@ -1,5 +1,5 @@
 Public Class frmCustom
-    Private Sub frmAddCustom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCustom_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.AppIcon
 
         'reads the x and y of the window to set it (if saved)
@@ -26,7 +26,7 @@ Public Class frmCustom
         lstCustomEntries.Select()
     End Sub
 
-    Private Sub frmAddCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmCustom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'writes the x and y of the window to be saved and remember it for later
         OptionsINI.WriteString("Window Settings", "CustomX", Me.Left)
         OptionsINI.WriteString("Window Settings", "CustomY", Me.Top)
@@ -46,7 +46,7 @@ Public Class frmCustom
         frmCustom_Edit.ShowDialog()
     End Sub
 
-    Private Sub btnRemoveEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
+    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         If lstCustomEntries.SelectedIndex >= 0 Then 'Only performs this next block if item index is greater than -1 (it is selected)
             ' This runs while the item is still in the list and selected, before it is removed.
             RemoveCustomEntry()

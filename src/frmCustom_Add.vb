@@ -5,7 +5,7 @@ Imports Microsoft.Win32
 Public Class frmCustom_Add
 
     'On form load do a few things.
-    Private Sub frmAddEntry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCustom_Add_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set form icon.
         Me.Icon = My.Resources.AppIcon
 
@@ -20,7 +20,7 @@ Public Class frmCustom_Add
         End If
     End Sub
 
-    Private Sub frmAddEntry_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmCustom_Add_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'Write window position to disk.
         OptionsINI.WriteString("Window Settings", "AddEntryX", CStr(Me.Left))
         OptionsINI.WriteString("Window Settings", "AddEntryY", CStr(Me.Top))

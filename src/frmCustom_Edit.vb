@@ -1,7 +1,7 @@
 Imports System.IO
 Public Class frmCustom_Edit
 
-    Private Sub frmEditEntry_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCustom_Edit_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.AppIcon
         EditEntryX = OptionsINI.GetString("Window Settings", "EditEntryX", "")
         EditEntryY = OptionsINI.GetString("Window Settings", "EditEntryY", "")
@@ -14,7 +14,7 @@ Public Class frmCustom_Edit
         EditCustomEntryLoad()
     End Sub
 
-    Private Sub frmEditEntry_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmCustom_Edit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         OptionsINI.WriteString("Window Settings", "EditEntryX", CStr(Me.Left))
         OptionsINI.WriteString("Window Settings", "EditEntryY", CStr(Me.Top))
     End Sub
