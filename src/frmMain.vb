@@ -78,7 +78,7 @@ Public Class frmMain
 
 
         'define version number
-        lblVerVal.Text = "Version: " & Application.ProductVersion & Chr(13) & Chr(10) & _
+        lblVerVal.Text = "Version: " & Application.ProductVersion & vbCrLf & _
         File.GetLastWriteTime(System.Reflection.Assembly.GetExecutingAssembly.Location).ToShortDateString
 
         'Update ignore list
@@ -178,7 +178,7 @@ Public Class frmMain
     End Sub
     Private Sub lnkEISavePath_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkEISavePath.LinkClicked
         ' Quotes keep a path with spaces as a single argument.
-        If Directory.Exists(txtEISavePathVal.Text) Then Process.Start("explorer", Chr(34) & txtEISavePathVal.Text & Chr(34))
+        If Directory.Exists(txtEISavePathVal.Text) Then Process.Start("explorer", ControlChars.Quote & txtEISavePathVal.Text & ControlChars.Quote)
     End Sub
     Private Sub tabMain_Selected(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabMain.Selected
         'Display Asset Info on appropriate tabPage
@@ -497,7 +497,7 @@ Public Class frmMain
 
             'Skip if b_arrDataLoc doesn't exist
             If Directory.Exists(b_arrDataLoc(CheckedIndex)) = False Then
-                SetStatusText(CheckedText & " has been removed, continuing..." & Chr(13) & Chr(10))
+                SetStatusText(CheckedText & " has been removed, continuing..." & vbCrLf)
                 Continue For
             End If
 
@@ -508,13 +508,13 @@ Public Class frmMain
             ParseMask()
 
             'Write status text
-            SetStatusText("(" & cCount & "/" & cTotal & ") Analyzing " & CheckedText.Replace(" - ", ": ") & "..." & Chr(13) & Chr(10))
+            SetStatusText("(" & cCount & "/" & cTotal & ") Analyzing " & CheckedText.Replace(" - ", ": ") & "..." & vbCrLf)
 
             'Export registry entry if it exists
             If b_arrRegLoc(CheckedIndex) <> "" Then
                 ' Exports the asset's registry key as sgbrd.reg into its data folder. This has to
                 ' finish before the zip step so the file can be picked up.
-                ShellAndWait("regedit", "/e " & Chr(34) & b_arrDataLoc(CheckedIndex) & "\sgbrd.reg" & Chr(34) & " " & Chr(34) & b_arrRegLoc(CheckedIndex) & Chr(34))
+                ShellAndWait("regedit", "/e " & ControlChars.Quote & b_arrDataLoc(CheckedIndex) & "\sgbrd.reg" & ControlChars.Quote & " " & ControlChars.Quote & b_arrRegLoc(CheckedIndex) & ControlChars.Quote)
             End If
 
             'Zip the files
@@ -541,15 +541,15 @@ Public Class frmMain
                         ' mask, registry location, note, cloud ID and classification, then a
                         ' marker line. The marker says restoring needs this, so keep the field
                         ' order and count.
-                        .Comment = "***** DO NOT MODIFY COMMENT. SGB.NET NEEDS THIS INFORMATION TO RESTORE SAVES.*****" & Chr(13) & Chr(10) & _
-                        zc_arrAsset(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrDataLoc(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrAppendPath(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrMask(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrRegLoc(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrNote(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrCloudID(CheckedIndex) & Chr(13) & Chr(10) & _
-                        zc_arrClassification(CheckedIndex) & Chr(13) & Chr(10) & _
+                        .Comment = "***** DO NOT MODIFY COMMENT. SGB.NET NEEDS THIS INFORMATION TO RESTORE SAVES.*****" & vbCrLf & _
+                        zc_arrAsset(CheckedIndex) & vbCrLf & _
+                        zc_arrDataLoc(CheckedIndex) & vbCrLf & _
+                        zc_arrAppendPath(CheckedIndex) & vbCrLf & _
+                        zc_arrMask(CheckedIndex) & vbCrLf & _
+                        zc_arrRegLoc(CheckedIndex) & vbCrLf & _
+                        zc_arrNote(CheckedIndex) & vbCrLf & _
+                        zc_arrCloudID(CheckedIndex) & vbCrLf & _
+                        zc_arrClassification(CheckedIndex) & vbCrLf & _
                          "***** DO NOT MODIFY COMMENT. SGB.NET NEEDS THIS INFORMATION TO RESTORE SAVES.*****"
 
                         'Add registry entry to zip if it exists
@@ -571,8 +571,8 @@ Public Class frmMain
                                                                 FileMode.OpenOrCreate, FileAccess.Write))
                     writer.BaseStream.Seek(0, SeekOrigin.End)
                     writer.Write("" & Now() & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & _
-                        Chr(13) & Chr(10) & "Backup: " & Path.GetFileName(bwSavePath & "\" & ZipFileName & ".sgbzip") & _
-                        ": " & ex.Message & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+                        vbCrLf & "Backup: " & Path.GetFileName(bwSavePath & "\" & ZipFileName & ".sgbzip") & _
+                        ": " & ex.Message & vbCrLf & vbCrLf)
                     writer.Close()
                 End Using
             End Try
@@ -604,12 +604,12 @@ Public Class frmMain
 
             'Check for .sgbzip
             If IO.File.Exists(ZipFileName) = False Then
-                SetStatusText(CheckedText & ".sgbzip has been removed, continuing..." & Chr(13) & Chr(10)) 'Write status text
+                SetStatusText(CheckedText & ".sgbzip has been removed, continuing..." & vbCrLf) 'Write status text
                 Continue For
             End If
 
             SetStatusText("(" & cCount & "/" & cTotal & ") " & _
-            "Analyzing " & CheckedText.Replace(" - ", ": ") & "..." & Chr(13) & Chr(10)) 'Write status text
+            "Analyzing " & CheckedText.Replace(" - ", ": ") & "..." & vbCrLf) 'Write status text
 
             'Unzip
             Try
@@ -644,15 +644,15 @@ Public Class frmMain
                                                                 FileMode.OpenOrCreate, FileAccess.Write))
                     Writer.BaseStream.Seek(0, SeekOrigin.End)
                     Writer.Write("" & Now() & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & _
-                                 Chr(13) & Chr(10) & "Restore: " & Path.GetFileName(CheckedText & ".sgbzip") & ": " & _
-                                ex.Message & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+                                 vbCrLf & "Restore: " & Path.GetFileName(CheckedText & ".sgbzip") & ": " & _
+                                ex.Message & vbCrLf & vbCrLf)
                     Writer.Close()
                 End Using
             End Try
 
             'Resolve registry
             If r_arrRegLoc(CheckedIndex) <> Nothing Then
-                ShellAndWait("regedit", "/s " & Chr(34) & r_arrDataLoc(CheckedIndex) & "\sgbrd.reg" & Chr(34))
+                ShellAndWait("regedit", "/s " & ControlChars.Quote & r_arrDataLoc(CheckedIndex) & "\sgbrd.reg" & ControlChars.Quote)
                 If IO.File.Exists(r_arrDataLoc(CheckedIndex) & "\sgbrd.reg") Then
                     File.Delete(r_arrDataLoc(CheckedIndex) & "\sgbrd.reg")
                 End If
@@ -672,7 +672,7 @@ Public Class frmMain
         ' Percent is entries saved out of all entries, e.g. 3 of 12 shows 25%.
         If e.EventType = ZipProgressEventType.Saving_AfterWriteEntry Then
             SetStatusText("(" & cCount & "/" & cTotal & ") Compressing " & CheckedText.Replace(" - ", ": ") & _
-            Chr(13) & Chr(10) & FormatNumber(100 * (e.EntriesSaved / e.EntriesTotal), 0) & "% Complete")
+            vbCrLf & FormatNumber(100 * (e.EntriesSaved / e.EntriesTotal), 0) & "% Complete")
         End If
 
         ' AbortOp cancels the zip save in progress. CancelAsync alone is only checked between
@@ -685,7 +685,7 @@ Public Class frmMain
         If e.EventType = ZipProgressEventType.Extracting_EntryBytesWritten Then
             EntryBytes = e.BytesTransferred
             SetStatusText("(" & cCount & "/" & cTotal & ") Extracting " & CheckedText.Replace(" - ", ": ") & _
-            Chr(13) & Chr(10) & FormatNumber(100 * ((CurrentBytes + EntryBytes) / TotalBytes), 0) & "% Complete")
+            vbCrLf & FormatNumber(100 * ((CurrentBytes + EntryBytes) / TotalBytes), 0) & "% Complete")
         End If
 
         ' Finished entries are folded into CurrentBytes and EntryBytes restarts at zero, so the
