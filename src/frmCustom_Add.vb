@@ -22,8 +22,8 @@ Public Class frmCustom_Add
 
     Private Sub frmCustom_Add_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'Write window position to disk.
-        OptionsINI.WriteString("Window Settings", "AddEntryX", CStr(Me.Left))
-        OptionsINI.WriteString("Window Settings", "AddEntryY", CStr(Me.Top))
+        OptionsINI.WriteString("Window Settings", "AddEntryX", Me.Left)
+        OptionsINI.WriteString("Window Settings", "AddEntryY", Me.Top)
         ' Clears the fields after saving the position so the next opening starts blank.
         AddClear()
     End Sub

@@ -15,8 +15,8 @@ Public Class frmCustom_Edit
     End Sub
 
     Private Sub frmCustom_Edit_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        OptionsINI.WriteString("Window Settings", "EditEntryX", CStr(Me.Left))
-        OptionsINI.WriteString("Window Settings", "EditEntryY", CStr(Me.Top))
+        OptionsINI.WriteString("Window Settings", "EditEntryX", Me.Left)
+        OptionsINI.WriteString("Window Settings", "EditEntryY", Me.Top)
     End Sub
 
     Private Sub txtEditDataLoc_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtEditDataLoc.TextChanged

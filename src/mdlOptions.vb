@@ -7,7 +7,7 @@ Module mdlOptions
     ''' missing key falls back to the default given in the call.
     ''' </summary>
     Public Sub EarlyOptions()
-        SavePath = CStr(OptionsINI.GetString("Options", "SavePath", "No folder selected."))
+        SavePath = OptionsINI.GetString("Options", "SavePath", "No folder selected.")
 
         ' SavePath keeps whatever was read, even when that folder is gone. Only the textbox is
         ' skipped, so it stays as the form set it.
@@ -15,23 +15,23 @@ Module mdlOptions
             frmMain.txtSavePath.Text = SavePath
         End If
 
-        NoBackupOverwrite = CBool(OptionsINI.GetString("Options", "NoBackupOverwrite", CBool(False)))
+        NoBackupOverwrite = CBool(OptionsINI.GetString("Options", "NoBackupOverwrite", False))
         frmMain.o_chkNoBackupOverwrite.Checked = NoBackupOverwrite
 
-        AddDatestamp = CStr(OptionsINI.GetString("Options", "AddDatestamp", CBool(False)))
-        frmMain.o_chkAddDatestamp.Checked = CBool(AddDatestamp)
+        AddDatestamp = CBool(OptionsINI.GetString("Options", "AddDatestamp", False))
+        frmMain.o_chkAddDatestamp.Checked = AddDatestamp
 
-        DetectCustomDB = CBool(OptionsINI.GetString("Options", "DetectCustomDB", CBool(True)))
+        DetectCustomDB = CBool(OptionsINI.GetString("Options", "DetectCustomDB", True))
         frmMain.o_chkDetectCustomDB.Checked = DetectCustomDB
 
         ' Setting o_chkDetectStandardDB runs its handler, which re-checks the four sub-options and
         ' saves True for each, so their saved values are read before it and given back after it.
-        Dim SavedApplications As Boolean = CBool(OptionsINI.GetString("Options", "DetectApplications", CBool(True)))
-        Dim SavedFlash As Boolean = CBool(OptionsINI.GetString("Options", "DetectFlash", CBool(True)))
-        Dim SavedCloud As Boolean = CBool(OptionsINI.GetString("Options", "DetectCloud", CBool(True)))
-        Dim SavedCache As Boolean = CBool(OptionsINI.GetString("Options", "DetectCache", CBool(True)))
+        Dim SavedApplications As Boolean = CBool(OptionsINI.GetString("Options", "DetectApplications", True))
+        Dim SavedFlash As Boolean = CBool(OptionsINI.GetString("Options", "DetectFlash", True))
+        Dim SavedCloud As Boolean = CBool(OptionsINI.GetString("Options", "DetectCloud", True))
+        Dim SavedCache As Boolean = CBool(OptionsINI.GetString("Options", "DetectCache", True))
 
-        DetectStandardDB = CBool(OptionsINI.GetString("Options", "DetectStandardDB", CBool(True)))
+        DetectStandardDB = CBool(OptionsINI.GetString("Options", "DetectStandardDB", True))
         frmMain.o_chkDetectStandardDB.Checked = DetectStandardDB
 
         DetectApplications = SavedApplications
@@ -48,7 +48,7 @@ Module mdlOptions
     End Sub
 
     Public Sub LateOptions()
-        DBUpdate = CBool(OptionsINI.GetString("Options", "DatabaseUpdate", CBool(False)))
+        DBUpdate = CBool(OptionsINI.GetString("Options", "DatabaseUpdate", False))
         frmMain.o_chkDBUpdate.Checked = DBUpdate
     End Sub
 

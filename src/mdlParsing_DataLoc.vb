@@ -35,13 +35,13 @@ Module mdlParsing_DataLoc
             ' read first. CurrentUser below replaces the result only if it did not name an
             ' existing folder. A missing value leaves just bAppendPath.
             If (Not IO.Directory.Exists(bDataLoc)) And (Not objRegKey Is Nothing) Then
-                bDataLoc = CStr(objRegKey.GetValue(strRegistryPath) & bAppendPath)
+                bDataLoc = objRegKey.GetValue(strRegistryPath) & bAppendPath
                 objRegKey.Dispose()
             End If
             'Then check within local user's registry hive
             objRegKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\" & strRegistrySubKey)
             If (Not IO.Directory.Exists(bDataLoc)) And (Not objRegKey Is Nothing) Then
-                bDataLoc = CStr(objRegKey.GetValue(strRegistryPath) & bAppendPath)
+                bDataLoc = objRegKey.GetValue(strRegistryPath) & bAppendPath
                 objRegKey.Dispose()
             End If
         End If
@@ -72,7 +72,7 @@ Module mdlParsing_DataLoc
             If i <> -1 Then Exit Sub
 
             bNewIndex = frmMain.b_lstDetected.Items.Add(bAsset)
-            frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset, CBool(True))))
+            frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset, True)))
             UpdateBackupArrays()
             UpdateCommentArrays()
         End If
@@ -105,7 +105,7 @@ Module mdlParsing_DataLoc
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strAppID & ")") Then Continue For
 
                 bNewIndex = frmMain.b_lstDetected.Items.Add(bAsset & " (" & strAppID & ")")
-                frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset & " (" & strAppID & ")", CBool(True))))
+                frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset & " (" & strAppID & ")", True)))
                 UpdateBackupArrays()
 
                 'Trick zParseCacheDataLoc into using this steamapps subfolder as its AppendPath by updating the appropriate variables 
@@ -142,7 +142,7 @@ Module mdlParsing_DataLoc
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strUserID & ")") Then Continue For
 
                 bNewIndex = frmMain.b_lstDetected.Items.Add(bAsset & " (" & strUserID & ")")
-                frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset & " (" & strUserID & ")", CBool(True))))
+                frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset & " (" & strUserID & ")", True)))
                 UpdateBackupArrays()
 
                 'Trick zParseCloudDataLoc into using this userdata subfolder as its AppendPath by updating the appropriate variables 
@@ -174,7 +174,7 @@ Module mdlParsing_DataLoc
         Dim myFolder As String
         For Each myFolder In sDataLoc
             bNewIndex = frmMain.b_lstDetected.Items.Add(bAsset)
-            frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset, CBool(True))))
+            frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset, True)))
 
             bDataLoc = myFolder
             UpdateBackupArrays()
@@ -205,13 +205,13 @@ Module mdlParsing_DataLoc
             'Check within local machine registry hive
             objRegKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\" & strRegistrySubKey)
             If (Not IO.Directory.Exists(zDataLoc)) And (Not objRegKey Is Nothing) Then
-                zDataLoc = CStr(objRegKey.GetValue(strRegistryPath) & zAppendPath)
+                zDataLoc = objRegKey.GetValue(strRegistryPath) & zAppendPath
                 objRegKey.Dispose()
             End If
             'Then check within local user's registry hive
             objRegKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\" & strRegistrySubKey)
             If (Not IO.Directory.Exists(zDataLoc)) And (Not objRegKey Is Nothing) Then
-                zDataLoc = CStr(objRegKey.GetValue(strRegistryPath) & zAppendPath)
+                zDataLoc = objRegKey.GetValue(strRegistryPath) & zAppendPath
                 objRegKey.Dispose()
             End If
         End If

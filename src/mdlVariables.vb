@@ -40,7 +40,7 @@ Module mdlVariables
     Public AbortOp As Boolean
 
     'Custom Folder and Classification Variables
-    Public AddDatestamp As String
+    Public AddDatestamp As Boolean
 
     Public cSQLconnect As New SQLiteConnection
     Public cSQLcommand As SQLiteCommand

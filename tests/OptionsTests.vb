@@ -18,7 +18,7 @@ Partial Public Class ProgramTests
                  OptionsINI.WriteString("Options", "DatabaseUpdate", "True")
                  EarlyOptions()
                  LateOptions()
-                 Assert.True(NoBackupOverwrite And CBool(AddDatestamp) And DBUpdate)
+                 Assert.True(NoBackupOverwrite And AddDatestamp And DBUpdate)
                  Assert.True(Main.o_chkNoBackupOverwrite.Checked And Main.o_chkAddDatestamp.Checked And Main.o_chkDBUpdate.Checked)
                  Assert.False(DetectFlash Or Main.o_chkDetectFlash.Checked)
                  ' Turning the standard database off turns its four sub-options off and disables them.
