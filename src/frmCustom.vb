@@ -15,8 +15,8 @@ Public Class frmCustom
         CustomEntriesList()
         LoadCustomList()
 
-        ' Nothing as an Integer is 0, so Clear All is enabled only when the list has entries.
-        If lstCustomEntries.Items.Count <> Nothing Then
+        ' Clear All is enabled only when the list has entries.
+        If lstCustomEntries.Items.Count <> 0 Then
             btnClearAll.Enabled = True
         End If
 
@@ -53,7 +53,7 @@ Public Class frmCustom
             lstCustomEntries.Items.Remove(lstCustomEntries.SelectedItem)
         End If
 
-        If lstCustomEntries.Items.Count = Nothing Then
+        If lstCustomEntries.Items.Count = 0 Then
             btnClearAll.Enabled = False
         End If
 

@@ -270,7 +270,7 @@ Public Class frmMain
         Next
 
         'Exit sub if nothing is checked
-        If arrCheckedIndex.Count = Nothing Then Exit Sub
+        If arrCheckedIndex.Count = 0 Then Exit Sub
 
         'Disable UI interaction
         bLockControls()
@@ -363,7 +363,7 @@ Public Class frmMain
         Next
 
         'Exit sub if nothing is checked
-        If arrCheckedIndex.Count = Nothing Then Exit Sub
+        If arrCheckedIndex.Count = 0 Then Exit Sub
 
         'Disable UI interaction
         rLockControls()
@@ -563,8 +563,6 @@ Public Class frmMain
                         Zip.Save()
                     End With
                 End Using
-
-                Exit Try
             Catch ex As Exception
                 'Log errors to disk
                 Using writer As New StreamWriter(New FileStream(Application.StartupPath & "\error.log", _
@@ -638,7 +636,6 @@ Public Class frmMain
                         If AbortOp = True Then Exit For
                     Next
                 End Using
-                Exit Try
             Catch ex As Exception
                 Using Writer As New StreamWriter(New FileStream(Application.StartupPath & "\error.log", _
                                                                 FileMode.OpenOrCreate, FileAccess.Write))

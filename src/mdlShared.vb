@@ -38,7 +38,7 @@ Module mdlShared
 
     'Shows entry information based on selection in the backup list.
     Public Sub BackupEI()
-        If frmMain.b_lstDetected.SelectedIndex = -1 = True Or frmMain.b_lstDetected.Items.Count = 0 = True Then
+        If frmMain.b_lstDetected.SelectedIndex = -1 Or frmMain.b_lstDetected.Items.Count = 0 Then
             ClearEI()
         Else
             frmMain.txtEISavePathVal.Text = CStr(mdlVariables.b_arrDataLoc.Item(frmMain.b_lstDetected.SelectedIndex))
@@ -56,7 +56,7 @@ Module mdlShared
 
     'Shows entry information based on selection in the restore list.
     Public Sub RestoreEI()
-        If frmMain.r_lstDetected.SelectedIndex = -1 = True Or frmMain.r_lstDetected.Items.Count = 0 = True Then
+        If frmMain.r_lstDetected.SelectedIndex = -1 Or frmMain.r_lstDetected.Items.Count = 0 Then
             ClearEI()
         Else
             frmMain.txtEISavePathVal.Text = CStr(mdlVariables.r_arrDataLoc.Item(frmMain.r_lstDetected.SelectedIndex))

@@ -116,7 +116,7 @@ Module mdlUpdate
     End Sub
 
     Public Sub DBDownloadComplete(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-        If e.Error Is Nothing = True Then
+        If e.Error Is Nothing Then
             AssetCheckStateSave()
             IgnoreListUpdate()
 
