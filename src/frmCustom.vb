@@ -61,10 +61,7 @@ Public Class frmCustom
     End Sub
 
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
-        Dim reply As String
-        reply = MessageBox.Show("This option will clear the entire list of custom entries. Are you sure you want to continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-
-        If reply = vbYes Then
+        If MessageBox.Show("This option will clear the entire list of custom entries. Are you sure you want to continue?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
             ' Each entry is selected before RemoveCustomEntry runs, so this loop must come before
             ' Items.Clear.
             For i = 0 To lstCustomEntries.Items.Count() - 1

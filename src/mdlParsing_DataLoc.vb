@@ -68,8 +68,7 @@ Module mdlParsing_DataLoc
         'If the location of our asset exists, or the registry key provided any data, add our asset to the asset list
         If IO.Directory.Exists(bDataLoc) Then
             'First, check for whether this entry is blanket-ignored
-            Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset)
-            If i <> -1 Then Exit Sub
+            If Array.IndexOf(IgnoreFile, bAsset) <> -1 Then Exit Sub
 
             bNewIndex = frmMain.b_lstDetected.Items.Add(bAsset)
             frmMain.b_lstDetected.SetItemChecked(bNewIndex, CBool(OptionsINI.GetString("Asset Selection", bAsset, True)))
@@ -97,9 +96,8 @@ Module mdlParsing_DataLoc
             bDataLoc = steamappsSubfolder.FullName & "\" & OldbDataLoc
             If IO.Directory.Exists(bDataLoc) Then
                 'First, check for whether this entry is blanket-ignored
-                Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset & " (" & strAppID & ")")
                 ' An ignored match skips only this subfolder.
-                If i <> -1 Then Continue For
+                If Array.IndexOf(IgnoreFile, bAsset & " (" & strAppID & ")") <> -1 Then Continue For
 
                 'Don't duplicate entry in detected assets
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strAppID & ")") Then Continue For
@@ -135,8 +133,7 @@ Module mdlParsing_DataLoc
             bDataLoc = userdataSubfolder.FullName & "\" & bCloudID
             If IO.Directory.Exists(bDataLoc) Then
                 'First, check for whether this entry is blanket-ignored
-                Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset & " (" & strUserID & ")")
-                If i <> -1 Then Continue For
+                If Array.IndexOf(IgnoreFile, bAsset & " (" & strUserID & ")") <> -1 Then Continue For
 
                 'Don't duplicate entry in detected assets
                 If frmMain.b_lstDetected.Items.Contains(bAsset & " (" & strUserID & ")") Then Continue For
@@ -164,8 +161,7 @@ Module mdlParsing_DataLoc
         If (frmMain.b_lstDetected.Items.Contains(bAsset) Or Not IO.Directory.Exists(bDataLoc)) Then Exit Sub
 
         'First, check for whether this entry is blanket-ignored
-        Dim i As Integer = Array.IndexOf(IgnoreFile, bAsset)
-        If i <> -1 Then Exit Sub
+        If Array.IndexOf(IgnoreFile, bAsset) <> -1 Then Exit Sub
 
         ' This searches every level below bDataLoc, and a subfolder that cannot be read makes the
         ' call throw.

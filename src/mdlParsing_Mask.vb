@@ -27,8 +27,7 @@ Module mdlParsing_Mask
         Select Case strLocation
             Case 0
                 'Put all inclusions in the inclusion mask
-                Dim DataString As String = CStr(b_arrMask(CheckedIndex))
-                packList = DataString.Split(","c)
+                packList = CStr(b_arrMask(CheckedIndex)).Split(","c)
                 For Each packEntry In packList
                     'Append \*.* if only a folder is given as the entry
                     If InStr(packEntry, ".") = 0 Then packEntry &= "\*.*"

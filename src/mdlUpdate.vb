@@ -16,11 +16,11 @@ Module mdlUpdate
             AppVer = appUpdatetxt(1)
             RelDate = appUpdatetxt(2)
         Catch ex As Exception
-            Dim fs2 As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
-            Dim sw2 As New StreamWriter(fs2)
-            sw2.BaseStream.Seek(0, SeekOrigin.End)
-            sw2.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "App Update: " & ex.Message & vbNewLine & vbNewLine)
-            sw2.Close()
+            Dim fs As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim sw As New StreamWriter(fs)
+            sw.BaseStream.Seek(0, SeekOrigin.End)
+            sw.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "App Update: " & ex.Message & vbNewLine & vbNewLine)
+            sw.Close()
             MessageBox.Show("Unable to determine latest application version. Please try again later.", "Update Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
@@ -56,11 +56,11 @@ Module mdlUpdate
             DBCompatibleApp = dbUpdatetxt(2)
             DBCompatibleAppRel = dbUpdatetxt(3)
         Catch ex As Exception
-            Dim fs2 As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
-            Dim sw2 As New StreamWriter(fs2)
-            sw2.BaseStream.Seek(0, SeekOrigin.End)
-            sw2.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "Database Update: " & ex.Message & vbNewLine & vbNewLine)
-            sw2.Close()
+            Dim fs As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim sw As New StreamWriter(fs)
+            sw.BaseStream.Seek(0, SeekOrigin.End)
+            sw.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "Database Update: " & ex.Message & vbNewLine & vbNewLine)
+            sw.Close()
             If DBSilentUpdate = False Then
                 MessageBox.Show("Unable to determine latest database version. Please try again later.", "Update Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -156,11 +156,11 @@ Module mdlUpdate
                 My.Computer.FileSystem.RenameFile("asset.db.bak", "asset.db")
             End If
 
-            Dim fs2 As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
-            Dim sw2 As New StreamWriter(fs2)
-            sw2.BaseStream.Seek(0, SeekOrigin.End)
-            sw2.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "Database Download: " & e.Error.ToString() & vbNewLine & vbNewLine)
-            sw2.Close()
+            Dim fs As New FileStream(System.Windows.Forms.Application.StartupPath & "\error.log", FileMode.OpenOrCreate, FileAccess.Write)
+            Dim sw As New StreamWriter(fs)
+            sw.BaseStream.Seek(0, SeekOrigin.End)
+            sw.Write(Now & "; SGB.NET " & Application.ProductVersion & "; Database " & DBVersion & vbNewLine & "Database Download: " & e.Error.ToString() & vbNewLine & vbNewLine)
+            sw.Close()
 
             If DBSilentUpdate = False Then
                 MessageBox.Show("An error has occured while attempting to update your database.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
