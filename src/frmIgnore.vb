@@ -20,7 +20,7 @@ Public Class frmIgnore
 
         For Each strIgnoredApp In IgnoreFile
 
-            Call lstIgnored.Items.Add(strIgnoredApp)
+            lstIgnored.Items.Add(strIgnoredApp)
 
         Next
 
@@ -32,7 +32,7 @@ Public Class frmIgnore
 
             If Not lstIgnored.Items.Contains(frmMain.b_lstDetected.Items(x)) Then
 
-                Call lstCurrent.Items.Add(frmMain.b_lstDetected.Items(x))
+                lstCurrent.Items.Add(frmMain.b_lstDetected.Items(x))
 
             End If
 
@@ -42,7 +42,7 @@ Public Class frmIgnore
         lblCurrentAssets.Text = "Current Assets: " & lstCurrent.Items.Count
         lblIgnoredAssets.Text = "Ignored Assets: " & lstIgnored.Items.Count
 
-        Call lstCurrent.Select()
+        lstCurrent.Select()
 
     End Sub
 
@@ -51,13 +51,13 @@ Public Class frmIgnore
         OptionsINI.WriteString("Window Settings", "IgnoreX", Me.Left)
         OptionsINI.WriteString("Window Settings", "IgnoreY", Me.Top)
 
-        Call IgnoreListSave()
-        Call IgnoreListUpdate()
+        IgnoreListSave()
+        IgnoreListUpdate()
 
         ' Load adds to both lists without clearing them first, so clearing here keeps a reopened
         ' instance from listing entries twice.
-        Call lstCurrent.Items.Clear()
-        Call lstIgnored.Items.Clear()
+        lstCurrent.Items.Clear()
+        lstIgnored.Items.Clear()
 
     End Sub
 
@@ -72,8 +72,8 @@ Public Class frmIgnore
 
             If lstCurrent.GetItemChecked(x) Then
 
-                Call lstIgnored.Items.Add(lstCurrent.Items(x))
-                Call lstCurrent.Items.Remove(lstCurrent.Items(x))
+                lstIgnored.Items.Add(lstCurrent.Items(x))
+                lstCurrent.Items.Remove(lstCurrent.Items(x))
 
             End If
 
@@ -82,7 +82,7 @@ Public Class frmIgnore
         lblCurrentAssets.Text = "Current Assets: " & lstCurrent.Items.Count
         lblIgnoredAssets.Text = "Ignored Assets: " & lstIgnored.Items.Count
 
-        Call lstCurrent.Select()
+        lstCurrent.Select()
 
     End Sub
 
@@ -95,8 +95,8 @@ Public Class frmIgnore
 
             If lstIgnored.GetItemChecked(x) Then
 
-                Call lstCurrent.Items.Add(lstIgnored.Items(x))
-                Call lstIgnored.Items.Remove(lstIgnored.Items(x))
+                lstCurrent.Items.Add(lstIgnored.Items(x))
+                lstIgnored.Items.Remove(lstIgnored.Items(x))
 
             End If
 
@@ -105,7 +105,7 @@ Public Class frmIgnore
         lblCurrentAssets.Text = "Current Assets: " & lstCurrent.Items.Count
         lblIgnoredAssets.Text = "Ignored Assets: " & lstIgnored.Items.Count
 
-        Call lstIgnored.Select()
+        lstIgnored.Select()
 
     End Sub
 
@@ -115,11 +115,11 @@ Public Class frmIgnore
 
         For x = 0 To lstCurrent.Items.Count - 1
 
-            Call lstCurrent.SetItemChecked(x, True)
+            lstCurrent.SetItemChecked(x, True)
 
         Next
 
-        Call lstCurrent.Select()
+        lstCurrent.Select()
 
     End Sub
 
@@ -129,11 +129,11 @@ Public Class frmIgnore
 
         For x = 0 To lstCurrent.Items.Count - 1
 
-            Call lstCurrent.SetItemChecked(x, False)
+            lstCurrent.SetItemChecked(x, False)
 
         Next
 
-        Call lstCurrent.Select()
+        lstCurrent.Select()
 
     End Sub
 
@@ -143,11 +143,11 @@ Public Class frmIgnore
 
         For x = 0 To lstIgnored.Items.Count - 1
 
-            Call lstIgnored.SetItemChecked(x, True)
+            lstIgnored.SetItemChecked(x, True)
 
         Next
 
-        Call lstIgnored.Select()
+        lstIgnored.Select()
 
     End Sub
 
@@ -157,11 +157,11 @@ Public Class frmIgnore
 
         For x = 0 To lstIgnored.Items.Count - 1
 
-            Call lstIgnored.SetItemChecked(x, False)
+            lstIgnored.SetItemChecked(x, False)
 
         Next
 
-        Call lstIgnored.Select()
+        lstIgnored.Select()
 
     End Sub
 
